@@ -1,0 +1,78 @@
+Imports System.Threading
+
+Namespace DPIScaling
+Public Module Globals
+
+    Friend Declare Auto Function SystemParametersInfo _
+         Lib "user32" (ByVal uAction As Long, _
+                                  ByVal lpvParam As Integer, _
+                                  ByRef uParam As Boolean, _
+                                  ByVal fuWinIni As Integer) _
+                                  As Long
+
+    Private ReadOnly SPI_SETLOGICALDPIOVERRIDE As UInteger = 159
+    Private ReadOnly SPI_GETLOGICALDPIOVERRIDE As UInteger = 158
+
+    ''' <summary>
+    ''' The position in this list, not the value, is what SetDpiScaling turns into a relative step.
+    ''' Keep the order ascending: a new entry shifts every later index.
+    ''' </summary>
+    Friend DpiVals As UInteger() = {100, 125, 150, 175, 200, 225, 250, 300, 350, 400, 450, 500}
+
+    Public Function GetRecommendedDPIScaling() As Integer
+        Dim DPISelector As Integer = 0
+        Dim DpiValAdjustment As Boolean = Nothing
+        Dim Result As Long
+        ' First Value is set to 0. Subsequent indices correspond to DPI setting * -1
+        DPISelector = 0
+        ' Returns -1 when the call reports failure, and SetDpiScaling then leaves the setting
+        ' unchanged.
+        Result = SystemParametersInfo(SPI_GETLOGICALDPIOVERRIDE, 0, DpiValAdjustment, 1)
+        If Result Then
+            Return CType(DpiVals(DPISelector * -1), Integer)
+        End If
+        Return -1
+    End Function
+
+    ' Sets the DPI for the System ONLY.  Any Applications that are already started will not see the change.  It must be notified first.
+    Public Sub SetDpiScaling(ByVal percentScaleToSet As Integer)
+        ' Get Current DPI
+        Dim CurrentScale As Integer = GetRecommendedDPIScaling()
+        If CurrentScale <= 0 Then
+            Exit Sub
+        End If
+
+        Dim counter As Integer = 0
+        Dim CurrentItemIndex As Integer = 0
+        Dim ChangeSelection As Integer = 0
+        ' A percentage not found in DpiVals leaves its index at 0, so it is treated as 100.
+        For Each v As Integer In DpiVals
+            If (CurrentScale = v) Then
+                CurrentItemIndex = counter
+            End If
+            If (percentScaleToSet = v) Then
+                ChangeSelection = counter
+            End If
+            ' Only the increment matters here; the value from Math.Max is not used.
+            Math.Max(Interlocked.Increment(counter), counter - 1)
+        Next
+
+        ' Change the System Value
+        Dim FlatIndex As Integer = ChangeSelection - CurrentItemIndex
+        Dim DpiValAdjustment As Boolean = Nothing
+
+        ' Second Parameter interpretation:  The Index from the Current DPI Index vs Index to Change for the DPIVal Array:
+        ' Example if the current DPI is 100, and you want to change it to 125, the Current DPI Index = 0 and the Index to Change = 1.
+        ' Thus the Second Parameter FlatIndex = (Index to Change - Current DPI Index) = 1 - 0 = 1
+        ' If the current DPI was 100 and we wanted to reduce it to 50, Then the FlatIndex = (OtherIndex - CurrentIndex) = -1
+        SystemParametersInfo(SPI_SETLOGICALDPIOVERRIDE, FlatIndex, DpiValAdjustment, 1)
+    End Sub
+
+    <STAThread>
+    Sub Main()
+        ' ShowDialog blocks until the form closes, so the program ends once the window is closed.
+        Dim form = New Form1()
+        form.ShowDialog()
+    End Sub
+End Module
+End Namespace
