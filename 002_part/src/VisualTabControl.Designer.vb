@@ -32,6 +32,7 @@ Partial Class VisualTabControl
 
         'この呼び出しは Windows フォーム デザイナで必要です。
         InitializeComponent()
+        SetStyle(ControlStyles.UserPaint, True)
 
     End Sub
 
