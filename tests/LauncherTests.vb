@@ -66,7 +66,7 @@ Public Class LauncherTests
     End Sub
 
     <Fact>
-    Public Sub SetDpiScalingSendsTheStepFromTheCurrentScale()
+    Public Sub SetDpiScalingSendsTheStepFromTheRecommendedScale()
         Dim stepFile As String = Path.GetTempFileName()
         Environment.SetEnvironmentVariable("DPI_STEP_FILE", stepFile)
         Try
@@ -78,7 +78,39 @@ Public Class LauncherTests
             Assert.Equal("1", stepFor(125))
             Assert.Equal("0", stepFor(100))
             Assert.Equal("0", stepFor(110))
+            ' The system reports 125% as its recommended scale: steps are taken from there.
+            Environment.SetEnvironmentVariable("DPI_RECOMMENDED_INDEX", "1")
+            Assert.Equal(125, GetRecommendedDPIScaling())
+            Assert.Equal("-1", stepFor(100))
         Finally
+            Environment.SetEnvironmentVariable("DPI_RECOMMENDED_INDEX", Nothing)
+            Environment.SetEnvironmentVariable("DPI_STEP_FILE", Nothing)
+            File.Delete(stepFile)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ScalingIsRestoredWhenTheSampleCannotStart()
+        Dim stepFile As String = Path.GetTempFileName()
+        Dim folder As String = Environment.CurrentDirectory
+        Environment.SetEnvironmentVariable("DPI_STEP_FILE", stepFile)
+        ' A folder without ローテーション管理.exe.
+        Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Try
+            Dim runAt125 = Sub(form As Form, radio As RadioButton, run As Button)
+                               form.Show()
+                               radio.Checked = True
+                               Assert.ThrowsAny(Of Exception)(Sub() run.PerformClick())
+                               Assert.Equal("0", File.ReadAllText(stepFile).Trim())
+                               form.Dispose()
+                           End Sub
+            Dim launcher As New Form1()
+            runAt125(launcher, launcher.Radio2, launcher.Exe_cmd)
+            Dim other As New DPIResolution.Form1()
+            runAt125(other, other.Radio2, other.Exe_cmd)
+        Finally
+            Directory.Delete(Environment.CurrentDirectory)
+            Environment.CurrentDirectory = folder
             Environment.SetEnvironmentVariable("DPI_STEP_FILE", Nothing)
             File.Delete(stepFile)
         End Try

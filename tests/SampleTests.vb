@@ -32,6 +32,29 @@ Public Class SampleTests
     End Sub
 
     <Fact>
+    Public Sub TitleGradientRunsTheChosenWay()
+        Using form As New frmMain()
+            form.Show()
+            Dim title = form.GradientLabel1
+            title.ShowShawdo = False
+            title.FirstColor = Color.Red
+            title.LastColor = Color.Blue
+            title.ColorStyle = GradientLabel.Styles.Vertical
+            title.xText = "一一一一一一一一"
+            title.Refresh()
+            Using shot As New Bitmap(title.Width, title.Height), g = Graphics.FromImage(shot)
+                g.CopyFromScreen(title.PointToScreen(Point.Empty), Point.Empty, shot.Size)
+                ' Along the row through the strokes a top-to-bottom gradient has one colour.
+                Dim ink = Function(y As Integer) Enumerable.Range(0, shot.Width).Where(Function(x) shot.GetPixel(x, y).G < 60).ToList()
+                Dim row = Enumerable.Range(0, shot.Height).OrderByDescending(Function(y) ink(y).Count).First()
+                Dim xs = ink(row)
+                Assert.True(xs.Count > 60, "the title's strokes are not on the screen")
+                Assert.InRange(CInt(shot.GetPixel(xs(2), row).R) - shot.GetPixel(xs(xs.Count - 3), row).R, -30, 30)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EnterMovesToTheNextCellWhetherEditingOrNot()
         Using form As New frmMain()
             form.Show()

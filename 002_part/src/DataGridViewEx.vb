@@ -16,9 +16,8 @@ Public Class DataGridViewEx
     Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
         'Enter キーが押されたとき、タブキーの動作を変える
         If e.KeyCode = Keys.Enter Then
-            ' Only the bare key code is passed, so Shift is dropped here, unlike in
-            ' ProcessDialogKey.
-            Return ProcessTabKey(e.KeyCode)
+            ' The modifiers are passed on, so Shift+Enter moves back, as in ProcessDialogKey.
+            Return ProcessTabKey(e.KeyData)
         End If
 
         Return MyBase.ProcessDataGridViewKey(e)

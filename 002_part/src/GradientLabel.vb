@@ -21,10 +21,11 @@ Public Class GradientLabel
     Private ShoPos As ShadowPostion
 
     Public Enum Styles
-        Backward = 0
-        Forward = 1
-        Horizantol = 2
-        Vertical = 3
+        ' Numbered as the LinearGradientMode of the same direction, which ColorStyle converts to.
+        Backward = 3
+        Forward = 2
+        Horizantol = 0
+        Vertical = 1
     End Enum
 
     Public Enum ShadowPostion
@@ -59,8 +60,7 @@ Public Class GradientLabel
             Return Style
         End Get
         Set(ByVal value As Styles)
-            ' Converted to LinearGradientMode by its number, so renumbering or reordering Styles
-            ' changes the drawn direction.
+            ' Converted to LinearGradientMode by its number (see Styles).
             Style = value
             Me.Invalidate()
         End Set
@@ -72,10 +72,10 @@ Public Class GradientLabel
             Return xContrast
         End Get
         Set(ByVal value As Integer)
-            xContrast = value
-            If xContrast < 0 Or xContrast > 12 Then
+            If value < 0 Or value > 12 Then
                 MsgBox("Invalid Value", MsgBoxStyle.Critical)
             Else
+                xContrast = value
                 Me.Invalidate()
             End If
         End Set
@@ -157,6 +157,7 @@ Public Class GradientLabel
                     ' With AutoSize on, the control takes the measured text size before drawing.
                     Me.Size = SF.ToSize
                 End If
+                xGra.Dispose()
                 xGra = Me.CreateGraphics
                 ' The gradient spans the measured text from the top-left corner, not the whole
                 ' control.
@@ -179,7 +180,7 @@ Public Class GradientLabel
                         xGra.DrawString(UserText, Me.Font, Brushes.Black, -3, 5)
                     End If
                     If ShoPos = ShadowPostion.LeftHalf Then
-                        xGra.DrawString(UserText, Me.Font, Brushes.Black, 1, 5)
+                        xGra.DrawString(UserText, Me.Font, Brushes.Black, -1, 5)
                     End If
                     If ShoPos = ShadowPostion.Right Then
                         xGra.DrawString(UserText, Me.Font, Brushes.Black, 3, 5)
@@ -189,6 +190,7 @@ Public Class GradientLabel
                     End If
                 End If
                 xGra.DrawString(UserText, Me.Font, LGB, 0, 5)
+                LGB.Dispose()
             End If
         Catch ex As Exception
 

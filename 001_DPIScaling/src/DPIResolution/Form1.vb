@@ -32,10 +32,13 @@ Public Class Form1
             prc.StartInfo.FileName = str実行FileName1
             prc.StartInfo.Arguments = ""
             prc.StartInfo.UseShellExecute = True
-            prc.Start()
-            prc.WaitForExit()
-            prc.Close()
-            SetDpiScaling(dpi)
+            Try
+                prc.Start()
+                prc.WaitForExit()
+                prc.Close()
+            Finally
+                SetDpiScaling(dpi)
+            End Try
 
         ElseIf Run_SW = 0 And Radio3.Checked = True Then
 
@@ -70,6 +73,7 @@ Public Class Form1
         Dim array() As Byte
         ReDim array(CInt(stream.Length - 1))
         Dim bytes As Integer = stream.Read(array, 0, CInt(stream.Length))
+        stream.Close()
         Dim m As New System.IO.MemoryStream(array, 0, bytes)
         LoadResource = m
     End Function
@@ -92,7 +96,7 @@ Public Class Form1
         k = CInt(stream.Length)
         Dim num As Integer
 
-        ReDim array1(CInt(stream.Length))
+        ReDim array1(CInt(stream.Length) - 1)
 
         If Dir(filename) <> "" Then
 
@@ -119,6 +123,7 @@ Public Class Form1
         prc.StartInfo.FileName = filename
         prc.Start()
         prc.WaitForExit()
+        prc.Close()
         Kill(filename)
 
         Cursor.Current = Cursors.Default

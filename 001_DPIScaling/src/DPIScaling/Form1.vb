@@ -40,12 +40,15 @@ Public Class Form1
             RunApp.StartInfo.FileName = FileName
             RunApp.StartInfo.Arguments = ""
             RunApp.StartInfo.UseShellExecute = True
-            RunApp.Start()
-            ' The DPI is restored only after the program exits, so it runs at 125% the whole time.
-            RunApp.WaitForExit()
-            RunApp.Close()
-            ' Reset the DPI back to the System Recommended Setting
-            SetDpiScaling(RecommendedDpi)
+            Try
+                RunApp.Start()
+                ' The DPI is restored only after the program exits, so it runs at 125% the whole time.
+                RunApp.WaitForExit()
+                RunApp.Close()
+            Finally
+                ' Reset the DPI back to the System Recommended Setting, also when the start fails
+                SetDpiScaling(RecommendedDpi)
+            End Try
         Else
             ' Run_SW is 0 only after a matching key was read at load or typed into PwdKey.
             If Run_SW = 0 And Radio3.Checked Then
@@ -74,6 +77,7 @@ Public Class Form1
         Dim Bytes As Byte()
 
         Result = ResourceStream.Read(b, 0, CInt(ResourceStream.Length)) 'read all data
+        ResourceStream.Close()
         Bytes = b
         Dim MemoryStream As New MemoryStream(Bytes, 0, Result)
         Return MemoryStream
@@ -92,7 +96,7 @@ Public Class Form1
 
         Dim pos As Integer = 0
         Dim dataLength As Integer = CInt(st.Length)
-        Dim data(CInt(st.Length)) As Byte
+        Dim data(CInt(st.Length) - 1) As Byte
         If Dir(writerFileName, vbNormal) <> "" Then
             Kill(writerFileName)
         End If
@@ -113,6 +117,7 @@ Public Class Form1
         ApExe.StartInfo.FileName = writerFileName
         ApExe.Start()
         ApExe.WaitForExit()
+        ApExe.Close()
         ' The extracted file is deleted only after its process exits.
         Kill(writerFileName)
         Cursor.Current = Cursors.Default

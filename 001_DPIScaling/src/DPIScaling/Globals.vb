@@ -4,11 +4,11 @@ Namespace DPIScaling
 Public Module Globals
 
     Friend Declare Auto Function SystemParametersInfo _
-         Lib "user32" (ByVal uAction As Long, _
+         Lib "user32" (ByVal uAction As UInteger, _
                                   ByVal lpvParam As Integer, _
-                                  ByRef uParam As Boolean, _
+                                  ByRef uParam As Integer, _
                                   ByVal fuWinIni As Integer) _
-                                  As Long
+                                  As Integer
 
     Private ReadOnly SPI_SETLOGICALDPIOVERRIDE As UInteger = 159
     Private ReadOnly SPI_GETLOGICALDPIOVERRIDE As UInteger = 158
@@ -27,7 +27,7 @@ Public Module Globals
         DPISelector = 0
         ' Returns -1 when the call reports failure, and SetDpiScaling then leaves the setting
         ' unchanged.
-        Result = SystemParametersInfo(SPI_GETLOGICALDPIOVERRIDE, 0, DpiValAdjustment, 1)
+        Result = SystemParametersInfo(SPI_GETLOGICALDPIOVERRIDE, 0, DPISelector, 1)
         If Result Then
             Return CType(DpiVals(DPISelector * -1), Integer)
         End If
