@@ -60,7 +60,8 @@ Public Class GradientLabel
             Return Style
         End Get
         Set(ByVal value As Styles)
-            ' Converted to LinearGradientMode by its number (see Styles).
+            ' Converted to LinearGradientMode by its number, so renumbering or reordering Styles
+            ' changes the drawn direction.
             Style = value
             Me.Invalidate()
         End Set
