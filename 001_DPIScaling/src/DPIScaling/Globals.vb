@@ -1,5 +1,3 @@
-Imports System.Threading
-
 Namespace DPIScaling
 Public Module Globals
 
@@ -20,16 +18,14 @@ Public Module Globals
     Friend DpiVals As UInteger() = {100, 125, 150, 175, 200, 225, 250, 300, 350, 400, 450, 500}
 
     Public Function GetRecommendedDPIScaling() As Integer
-        Dim DPISelector As Integer = 0
-        Dim DpiValAdjustment As Boolean = Nothing
-        Dim Result As Long
         ' First Value is set to 0. Subsequent indices correspond to DPI setting * -1
-        DPISelector = 0
+        Dim DPISelector As Integer = 0
+        Dim Result As Long
         ' Returns -1 when the call reports failure, and SetDpiScaling then leaves the setting
         ' unchanged.
         Result = SystemParametersInfo(SPI_GETLOGICALDPIOVERRIDE, 0, DPISelector, 1)
         If Result Then
-            Return CType(DpiVals(DPISelector * -1), Integer)
+            Return DpiVals(DPISelector * -1)
         End If
         Return -1
     End Function
@@ -53,19 +49,17 @@ Public Module Globals
             If (percentScaleToSet = v) Then
                 ChangeSelection = counter
             End If
-            ' Only the increment matters here; the value from Math.Max is not used.
-            Math.Max(Interlocked.Increment(counter), counter - 1)
+            counter += 1
         Next
 
         ' Change the System Value
         Dim FlatIndex As Integer = ChangeSelection - CurrentItemIndex
-        Dim DpiValAdjustment As Boolean = Nothing
 
         ' Second Parameter interpretation:  The Index from the Current DPI Index vs Index to Change for the DPIVal Array:
         ' Example if the current DPI is 100, and you want to change it to 125, the Current DPI Index = 0 and the Index to Change = 1.
         ' Thus the Second Parameter FlatIndex = (Index to Change - Current DPI Index) = 1 - 0 = 1
         ' If the current DPI was 100 and we wanted to reduce it to 50, Then the FlatIndex = (OtherIndex - CurrentIndex) = -1
-        SystemParametersInfo(SPI_SETLOGICALDPIOVERRIDE, FlatIndex, DpiValAdjustment, 1)
+        SystemParametersInfo(SPI_SETLOGICALDPIOVERRIDE, FlatIndex, 0, 1)
     End Sub
 
     <STAThread>
