@@ -1,4 +1,3 @@
-Imports System.Drawing.Drawing2D
 Imports System.IO
 
 Namespace DPIScaling
@@ -18,9 +17,8 @@ Public Class Form1
         ElseIf Radio2.Checked Then
             ' ファイル名を設定します。
 
-            Dim ItemArray() As String = System.Environment.GetCommandLineArgs()
             Dim FileName As String
-            Dim Percent100 As Integer = 125
+            Dim Percent125 As Integer = 125
             FileName = "ローテーション管理.exe"
             Dim RecommendedDpi As Integer
 
@@ -34,7 +32,7 @@ Public Class Form1
             End If
 
             ' Set to 125%
-            SetDpiScaling(Percent100)
+            SetDpiScaling(Percent125)
 
             Dim RunApp As System.Diagnostics.Process = New System.Diagnostics.Process()
             RunApp.StartInfo.FileName = FileName
@@ -72,24 +70,19 @@ Public Class Form1
     Protected Friend Shared Function LoadResource(ResourceName As String) As MemoryStream
         Dim ResourceStream As Stream = Reflection.Assembly.GetExecutingAssembly.GetManifestResourceStream(ResourceName)
         If ResourceStream Is Nothing Then Return Nothing
-        Dim b(ResourceStream.Length - 1) As Byte
+        Dim Buffer(ResourceStream.Length - 1) As Byte
         Dim Result As Integer
-        Dim Bytes As Byte()
 
-        Result = ResourceStream.Read(b, 0, CInt(ResourceStream.Length)) 'read all data
+        Result = ResourceStream.Read(Buffer, 0, CInt(ResourceStream.Length)) 'read all data
         ResourceStream.Close()
-        Bytes = b
-        Dim MemoryStream As New MemoryStream(Bytes, 0, Result)
-        Return MemoryStream
+        Return New MemoryStream(Buffer, 0, Result)
     End Function
 
 
     Private Sub SourceOut()
         Cursor.Current = Cursors.WaitCursor
-        'アセンブリのロード
-        Dim asm As Reflection.Assembly = Me.[GetType].Assembly
         'リソースを抽出し書庫にストリームをコピーする
-        Dim st As IO.Stream = LoadResource(Me.[GetType].Namespace & ".DPIScaling-2022. NET6.EXE")
+        Dim st As IO.Stream = LoadResource(Me.GetType().Namespace & ".DPIScaling-2022. NET6.EXE")
         ' This is a relative name, so the file goes to the current working directory rather than
         ' Application.StartupPath.
         Dim writerFileName As String = "Pelneto.exe"
