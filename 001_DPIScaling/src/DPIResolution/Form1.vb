@@ -14,9 +14,6 @@ Public Class Form1
 
         ElseIf Radio2.Checked = True Then
 
-            Dim Args As String()
-            'コマンドライン引数を取得する
-            Args = Environment.GetCommandLineArgs()
             Dim intDPI As Integer = 125
             Dim str実行FileName1 As String
             str実行FileName1 = "ローテーション管理.exe"
@@ -67,36 +64,34 @@ Public Class Form1
     End Sub
 
     Protected Friend Shared Function LoadResource(ByVal ResourceName As String) As System.IO.MemoryStream
-        Dim v As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
-        Dim stream As System.IO.Stream = v.GetManifestResourceStream(ResourceName)
+        Dim asm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
+        Dim stream As System.IO.Stream = asm.GetManifestResourceStream(ResourceName)
         If stream Is Nothing Then Return Nothing
-        Dim array() As Byte
-        ReDim array(CInt(stream.Length - 1))
-        Dim bytes As Integer = stream.Read(array, 0, CInt(stream.Length))
+        Dim buffer() As Byte
+        ReDim buffer(CInt(stream.Length - 1))
+        Dim readLength As Integer = stream.Read(buffer, 0, CInt(stream.Length))
         stream.Close()
-        Dim m As New System.IO.MemoryStream(array, 0, bytes)
-        LoadResource = m
+        LoadResource = New System.IO.MemoryStream(buffer, 0, readLength)
     End Function
 
     Private Sub SourceOut()
 
         Cursor.Current = Cursors.WaitCursor
-        Dim v As System.Reflection.Assembly = Me.GetType().Assembly
 
-        Const array As String = "DPIScaling-2022.NET8.EXE"
+        Const resourceFile As String = "DPIScaling-2022.NET8.EXE"
 
-        Dim stream As System.IO.Stream = LoadResource(Me.GetType().Namespace & "." & array)
+        Dim stream As System.IO.Stream = LoadResource(Me.GetType().Namespace & "." & resourceFile)
 
         Dim filename As String = "Ymrnk.exe"
 
-        Dim array1() As Byte
+        Dim data() As Byte
 
-        Dim i As Integer = 0
-        Dim k As Integer
-        k = CInt(stream.Length)
-        Dim num As Integer
+        Dim pos As Integer = 0
+        Dim dataLength As Integer
+        dataLength = CInt(stream.Length)
+        Dim readLength As Integer
 
-        ReDim array1(CInt(stream.Length) - 1)
+        ReDim data(CInt(stream.Length) - 1)
 
         If Dir(filename) <> "" Then
 
@@ -104,18 +99,18 @@ Public Class Form1
 
         End If
 
-        Do While k + 1 > 0
-            num = stream.Read(array1, i, k)
-            If num = 0 Then
+        Do While dataLength + 1 > 0
+            readLength = stream.Read(data, pos, dataLength)
+            If readLength = 0 Then
                 Exit Do
             End If
-            i += num
-            k -= num
+            pos += readLength
+            dataLength -= readLength
         Loop
 
 
         Dim fs As New System.IO.FileStream(filename, System.IO.FileMode.Create)
-        fs.Write(array1, 0, array1.Length)
+        fs.Write(data, 0, data.Length)
         fs.Close()
 
 
