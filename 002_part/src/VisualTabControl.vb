@@ -54,21 +54,21 @@ Public Class VisualTabControl
             End If
 
             ' Create a bitmap the size of the tab
-            Dim dim_ As Size
+            Dim bitmapSize As Size
             ' The tab is drawn upright, so side tabs get a bitmap with width and height swapped,
             ' which the rotation below turns back into the tab's shape.
             If Me.Alignment = TabAlignment.Left OrElse _
             Me.Alignment = TabAlignment.Right Then
-                dim_ = New Size(rc.Height, rc.Width)
+                bitmapSize = New Size(rc.Height, rc.Width)
             Else
-                dim_ = rc.Size
+                bitmapSize = rc.Size
             End If
             Dim tabText As String = page.Text
             ' Bottom tabs are drawn without text because the bitmap is turned 180 degrees; the
             ' text is drawn after the rotation instead.
             If Me.Alignment = TabAlignment.Bottom Then tabText = ""
 
-            Dim bm As New Bitmap(dim_.Width, dim_.Height)
+            Dim bm As New Bitmap(bitmapSize.Width, bitmapSize.Height)
 
             ' Draw the tab in the bitmap
             Dim g As Graphics = Graphics.FromImage(bm)
