@@ -153,7 +153,7 @@ Public Class GradientLabel
         Try
             ' With ShowGradient off, neither the text nor the shadow is drawn.
             If IsGradient Then
-                Dim SF As New SizeF(xGra.MeasureString(UserText, Me.Font))
+                Dim SF As SizeF = xGra.MeasureString(UserText, Me.Font)
                 If Me.AutoSize Then
                     ' With AutoSize on, the control takes the measured text size before drawing.
                     Me.Size = SF.ToSize
